@@ -21,6 +21,7 @@ Partial Public Class UI
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Timer3 As System.Windows.Forms.Timer
     Friend WithEvents TakeSnapshotToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private p As Process, PermitChange As Boolean
 
     Private Sub RichTextBoxPrintCtrl1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles RichTextBoxPrintCtrl1.LinkClicked
 

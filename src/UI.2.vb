@@ -71,7 +71,7 @@ Partial Public Class UI
         End If
     End Sub
 
-    Private Sub FindNextToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FindNextToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindNextToolStripMenuItem.Click
         On Error Resume Next
         Dim comment As String = ""
         If Find = "" Then Exit Sub

@@ -22,8 +22,11 @@ Partial Public Class UI
     Friend WithEvents DeleteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents SelectAllToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents FindToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FindNextToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TimeStampToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents FormatToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FontToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents WordWrapToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents OptionsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ViewToolStripMenuItem As ToolStripMenuItem
@@ -104,12 +107,15 @@ Partial Public Class UI
         Me.DeleteToolStripMenuItem = New ToolStripMenuItem("&Delete")
         Me.SelectAllToolStripMenuItem = New ToolStripMenuItem("Select &All") With {.ShortcutKeys = Keys.Control Or Keys.A}
         Me.FindToolStripMenuItem = New ToolStripMenuItem("&Find and Replace") With {.ShortcutKeys = Keys.Control Or Keys.F}
+        Me.FindNextToolStripMenuItem = New ToolStripMenuItem("Find &Next") With {.ShortcutKeys = Keys.F3}
         Me.TimeStampToolStripMenuItem = New ToolStripMenuItem("Time &Stamp") With {.ShortcutKeys = Keys.F5}
         Me.EditToolStripMenuItem = New ToolStripMenuItem("&Edit", Nothing, UndoToolStripMenuItem, RedoToolStripMenuItem, _
             New ToolStripSeparator(), CutToolStripMenuItem, CopyToolStripMenuItem, PasteToolStripMenuItem, DeleteToolStripMenuItem, _
-            New ToolStripSeparator(), SelectAllToolStripMenuItem, FindToolStripMenuItem, TimeStampToolStripMenuItem)
+            New ToolStripSeparator(), SelectAllToolStripMenuItem, FindToolStripMenuItem, FindNextToolStripMenuItem, TimeStampToolStripMenuItem)
 
         'Format menu
+        Me.FontToolStripMenuItem = New ToolStripMenuItem("&Font...")
+        Me.WordWrapToolStripMenuItem = New ToolStripMenuItem("&Word Wrap")
         Me.IndentToolStripMenuItem = New ToolStripMenuItem("&Indent", My.Resources.Indent1)
         Me.ToolStripMenuItem6 = New ToolStripSeparator()
         Me.BoldToolStripMenuItem = New ToolStripMenuItem("&Bold", My.Resources.bold) With {.ShortcutKeys = Keys.Control Or Keys.B}
@@ -122,7 +128,7 @@ Partial Public Class UI
         Me.ToolStripMenuItem8 = New ToolStripSeparator()
         Me.BulletListToolStripMenuItem = New ToolStripMenuItem("Bullet Li&st", My.Resources.Bullet)
         Me.HighlightToolStripMenuItem = New ToolStripMenuItem("&Highlight", My.Resources.paint)
-        Me.FormatToolStripMenuItem = New ToolStripMenuItem("F&ormat", Nothing, IndentToolStripMenuItem, ToolStripMenuItem6, _
+        Me.FormatToolStripMenuItem = New ToolStripMenuItem("F&ormat", Nothing, FontToolStripMenuItem, WordWrapToolStripMenuItem, IndentToolStripMenuItem, ToolStripMenuItem6, _
             BoldToolStripMenuItem, ItalicToolStripMenuItem, UnderlineToolStripMenuItem, ToolStripMenuItem7, AlignLeftToolStripMenuItem, _
             AlignCenterToolStripMenuItem, AlignRightToolStripMenuItem, ToolStripMenuItem8, BulletListToolStripMenuItem, HighlightToolStripMenuItem)
 
@@ -169,9 +175,10 @@ Partial Public Class UI
         Me.ToolStripMenuItem15 = New ToolStripMenuItem("24")
         Me.ToolStripMenuItem16 = New ToolStripMenuItem("36")
         Me.CustomToolStripMenuItem2 = New ToolStripMenuItem("Custom...")
-        Me.ToolStripDropDownButton1 = New ToolStripDropDownButton("10", Nothing, ToolStripMenuItem18, ToolStripMenuItem10, _
+        Me.ToolStripDropDownButton1 = New ToolStripDropDownButton("10") With {.ToolTipText = "Font Size"}
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New ToolStripItem() {ToolStripMenuItem18, ToolStripMenuItem10, _
             ToolStripMenuItem19, ToolStripMenuItem11, ToolStripMenuItem12, ToolStripMenuItem13, ToolStripMenuItem14, _
-            ToolStripMenuItem20, ToolStripMenuItem15, ToolStripMenuItem16, CustomToolStripMenuItem2) With {.ToolTipText = "Font Size"}
+            ToolStripMenuItem20, ToolStripMenuItem15, ToolStripMenuItem16, CustomToolStripMenuItem2})
         Me.ToolStripButton7 = New ToolStripButton(Nothing, My.Resources.bold) With {.ToolTipText = "Bold"}
         Me.ToolStripButton8 = New ToolStripButton(Nothing, My.Resources.italic) With {.ToolTipText = "Italic"}
         Me.ToolStripButton9 = New ToolStripButton(Nothing, My.Resources.underlne) With {.ToolTipText = "Underline"}

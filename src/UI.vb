@@ -243,6 +243,8 @@ Partial Public Class UI
 
         Collection.Forms.Add(Me)
 
+        NotesPath = Application.StartupPath & "\Notes"
+
         'init settings
         Me.Text = "Clip Notes - Untitled"
 
@@ -375,11 +377,9 @@ Partial Public Class UI
 
             End If
 
-        Else
-
-            End
-
         End If
+
+        End
 
     End Sub
 
@@ -429,7 +429,7 @@ Partial Public Class UI
 
     End Sub
 
-    Private Sub WordWrapToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WordWrapToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WordWrapToolStripMenuItem.Click
 
         'error handling
         On Error Resume Next
@@ -499,7 +499,7 @@ Partial Public Class UI
 
     End Sub
 
-    Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontToolStripMenuItem.Click
 
         'error handling
         On Error Resume Next
@@ -643,7 +643,14 @@ Partial Public Class UI
 
     Private Sub ToolStripMenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem18.Click
 
+        'error handling
+        On Error Resume Next
+
         Me.ToolStripDropDownButton1.Text = "8"
+
+        txtChanged = True
+
+        RichTextBoxPrintCtrl1.SelectionFont = New Font(RichTextBoxPrintCtrl1.SelectionFont.Name, CSng(Me.ToolStripDropDownButton1.Text))
 
     End Sub
 

@@ -7,6 +7,13 @@ Namespace RichTextBoxPrintCtrl
         Inherits RichTextBox
 
         ''' <summary>
+        ''' Saves the note as rich text whatever the file's extension, as the control does on Windows.
+        ''' </summary>
+        Public Overloads Sub SaveFile(ByVal path As String)
+            MyBase.SaveFile(path, RichTextBoxStreamType.RichText)
+        End Sub
+
+        ''' <summary>
         ''' Lays out the characters from charFrom up to charTo inside e.MarginBounds, draws those
         ''' that fit and returns the index of the first character that did not fit.
         ''' </summary>

@@ -1,5 +1,5 @@
 ' Stand-in for the outside RichTextBoxPrintCtrl control: a RichTextBox that prints a range of its
-' text onto a page, in the control's font.
+' text onto a page, in the control's font, and that saves and finds as the control does on Windows.
 
 Namespace RichTextBoxPrintCtrl
 
@@ -12,6 +12,20 @@ Namespace RichTextBoxPrintCtrl
         Public Overloads Sub SaveFile(ByVal path As String)
             MyBase.SaveFile(path, RichTextBoxStreamType.RichText)
         End Sub
+
+        ''' <summary>
+        ''' Finds str between start and end and selects it, as the control does on Windows; returns
+        ''' where it starts, or -1.
+        ''' </summary>
+        Public Overloads Function Find(ByVal str As String, ByVal start As Integer, ByVal [end] As Integer, ByVal options As RichTextBoxFinds) As Integer
+            Dim found As Integer = MyBase.Find(str, start, [end], options)
+            If found >= 0 Then [Select](found, str.Length)
+            Return found
+        End Function
+
+        Public Overloads Function Find(ByVal str As String) As Integer
+            Return Find(str, 0, TextLength, RichTextBoxFinds.None)
+        End Function
 
         ''' <summary>
         ''' Lays out the characters from charFrom up to charTo inside e.MarginBounds, draws those

@@ -1,12 +1,14 @@
-Imports System.Reflection
-
 ''' <summary>
-''' Drives the UI form as the program does: shows it, raises its timers' ticks and reads the
-''' fields its handlers keep.
+''' Drives the UI form as the program does: shows it, raises its controls' and timers' events and
+''' reads the fields its handlers keep. Each form works in the test output folder, where the
+''' build puts the button images and the help notes.
 ''' </summary>
 Module Driver
 
+    Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
     Function Start() As UI
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Dim ui As New UI()
         ui.Show()
         Application.DoEvents()
@@ -17,18 +19,55 @@ Module Driver
         ui.txtChanged = False
         ui.Close()
         ui.Dispose()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+            f.Close()
+        Next
+    End Sub
+
+    ''' <summary>Raises a control's or timer's event through its protected On method.</summary>
+    Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal e As EventArgs)
+        Dim t = target.GetType()
+        Do Until t.GetMethod(onMethod, Hidden) IsNot Nothing
+            t = t.BaseType
+        Loop
+        t.GetMethod(onMethod, Hidden).Invoke(target, {e})
     End Sub
 
     Sub Tick(ByVal timer As Timer)
-        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(timer, {EventArgs.Empty})
+        Raise(timer, "OnTick", EventArgs.Empty)
     End Sub
 
     Function GetField(ByVal ui As UI, ByVal name As String) As Object
-        Return GetType(UI).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(ui)
+        Return GetType(UI).GetField(name, Hidden).GetValue(ui)
     End Function
 
     Sub SetField(ByVal ui As UI, ByVal name As String, ByVal value As Object)
-        GetType(UI).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(ui, value)
+        GetType(UI).GetField(name, Hidden).SetValue(ui, value)
     End Sub
 
+    ''' <summary>Replaces the note's text with plain text and selects from start for length.</summary>
+    Sub SetNote(ByVal ui As UI, ByVal text As String, Optional ByVal start As Integer = 0, Optional ByVal length As Integer = 0)
+        ui.RichTextBoxPrintCtrl1.Text = text
+        ui.RichTextBoxPrintCtrl1.Select(start, length)
+    End Sub
+
+    Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+
 End Module
+
+''' <summary>
+''' Each test gets a new UI, shown as the program shows it, and closes it with every window it
+''' opened.
+''' </summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected ReadOnly ui As UI = Start()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Finish(ui)
+    End Sub
+
+End Class

@@ -26,11 +26,7 @@ Module Driver
 
     ''' <summary>Raises a control's or timer's event through its protected On method.</summary>
     Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal e As EventArgs)
-        Dim t = target.GetType()
-        Do Until t.GetMethod(onMethod, Hidden) IsNot Nothing
-            t = t.BaseType
-        Loop
-        t.GetMethod(onMethod, Hidden).Invoke(target, {e})
+        target.GetType().GetMethod(onMethod, Hidden).Invoke(target, {e})
     End Sub
 
     Sub Tick(ByVal timer As Timer)

@@ -30,10 +30,10 @@ Partial Public Class UI
     ''' </summary>
     Public txtChanged As Boolean
     ''' <summary>
-    ''' FirstCharacter keeps the search position between clicks, and Find holds the last search
-    ''' term.
+    ''' FirstCharacter keeps the position of the last match between clicks, -1 while there is none,
+    ''' and Find holds the last search term.
     ''' </summary>
-    Private FirstCharacter As Integer, Find As String, GraphicsPath As String
+    Private FirstCharacter As Integer = -1, Find As String, GraphicsPath As String
     Private checkPrint As Integer, FontUnderlined As Boolean, FontItalics As Boolean, FontBold As Boolean
     Private Sub ToolStripMenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem20.Click
         ' Every handler here uses On Error Resume Next. A failing line, such as a Nothing
@@ -76,10 +76,10 @@ Partial Public Class UI
         Dim comment As String = ""
         If Find = "" Then Exit Sub
         ' Moving past the length of the last search keeps Find from matching the same place again.
-        ' A match at 10 for "abc" makes the next search start at 13.
-        FirstCharacter = FirstCharacter + Len(Find)
-        ' Find returns -1 when nothing more matches. The next click then starts from Len(Find) -
-        ' 1, near the top of the text.
+        ' A match at 10 for "abc" makes the next search start at 13. With no last match, or when
+        ' the text has become too short for that, the search starts at the top.
+        If FirstCharacter < 0 Or FirstCharacter + Len(Find) > Len(RichTextBoxPrintCtrl1.Text) Then FirstCharacter = 0 Else FirstCharacter = FirstCharacter + Len(Find)
+        ' Find returns -1 when nothing more matches, so the next click starts at the top again.
         FirstCharacter = RichTextBoxPrintCtrl1.Find(Find, FirstCharacter, Len(RichTextBoxPrintCtrl1.Text), RichTextBoxFinds.None)
     End Sub
 
@@ -88,7 +88,7 @@ Partial Public Class UI
         Find = TextBox1.Text
         ' The placeholder prompt counts as an empty search.
         If (Find = "") Or Find = "[Find or replace what ... ]" Then Exit Sub
-        FirstCharacter = FirstCharacter + Len(Find)
+        If FirstCharacter < 0 Or FirstCharacter + Len(Find) > Len(RichTextBoxPrintCtrl1.Text) Then FirstCharacter = 0 Else FirstCharacter = FirstCharacter + Len(Find)
         FirstCharacter = RichTextBoxPrintCtrl1.Find(Find, FirstCharacter, Len(RichTextBoxPrintCtrl1.Text), RichTextBoxFinds.None)
         RichTextBoxPrintCtrl1.Focus()
     End Sub
@@ -108,9 +108,13 @@ Partial Public Class UI
         On Error Resume Next
         ' The placeholder text in the replace box is treated as no replacement.
         If (TextBox2.Text = "") Or (TextBox2.Text = "[Replace with ... ]") Then Exit Sub
-        ' Replace compares as binary by default, so it is case-sensitive, and it changes every
-        ' occurrence. Writing Text back replaces the whole content of the editor.
-        RichTextBoxPrintCtrl1.Text = Replace(RichTextBoxPrintCtrl1.Text, TextBox1.Text, TextBox2.Text)
+        ' Every occurrence is replaced in place, case-sensitively, so the note keeps its formatting.
+        ' Each next search starts after the text just put in.
+        Dim Found As Integer = RichTextBoxPrintCtrl1.Find(TextBox1.Text, 0, RichTextBoxPrintCtrl1.TextLength, RichTextBoxFinds.MatchCase)
+        Do While Found >= 0 And TextBox1.Text <> ""
+            RichTextBoxPrintCtrl1.SelectedText = TextBox2.Text
+            Found = RichTextBoxPrintCtrl1.Find(TextBox1.Text, Found + Len(TextBox2.Text), RichTextBoxPrintCtrl1.TextLength, RichTextBoxFinds.MatchCase)
+        Loop
     End Sub
 
     Private Sub TextBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.Enter
@@ -151,19 +155,21 @@ Partial Public Class UI
                 ' After the message, the replace box is reset to its placeholder.
                 CustomDialog.Button1.Visible = False : CustomDialog.Button2.Visible = False : CustomDialog.Button3.Text = "OK" : CustomDialog.Show() : TextBox2.Text = "[Replace with ... ]" : Exit Sub
             End If
-            ' Find(string) selects the match when it finds one. When it finds nothing, the
-            ' selection stays empty, and the next line inserts the replacement at the caret.
+            ' Find(string) selects the match when it finds one. When it finds nothing, nothing is
+            ' replaced.
             Dim CheckText As Integer = RichTextBoxPrintCtrl1.Find(Find)
+            If CheckText < 0 Then Exit Sub
         End If
+        If TextBox2.Text = "" Or TextBox2.Text = "[Replace with ... ]" Then Exit Sub
         RichTextBoxPrintCtrl1.SelectedText = TextBox2.Text
     End Sub
 
     Private Sub CustomToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomToolStripMenuItem2.Click
         On Error Resume Next
-        ' The dialog is seeded with the current font. If the user cancels, FontDialog1.Font still
-        ' holds that font, so the selection just gets its own font back.
+        ' The dialog is seeded with the current font. If the user cancels, nothing changes.
         FontDialog1.Font = RichTextBoxPrintCtrl1.SelectionFont
-        FontDialog1.ShowDialog() : RichTextBoxPrintCtrl1.SelectionFont = FontDialog1.Font
+        If FontDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        RichTextBoxPrintCtrl1.SelectionFont = FontDialog1.Font
         ' The Single size is converted to text for the button caption.
         ToolStripComboBox1.Text = FontDialog1.Font.Name : ToolStripDropDownButton1.Text = FontDialog1.Font.Size
     End Sub
@@ -423,10 +429,10 @@ Partial Public Class UI
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         On Error Resume Next
-        ' Clipboard.SetText throws on an empty string. With no selection the error is skipped and
-        ' the next line clears an empty selection.
+        ' Clipboard.SetText throws on an empty string, or when the clipboard cannot be set. The
+        ' selection is then kept, so no text is lost.
         Clipboard.SetText(RichTextBoxPrintCtrl1.SelectedText.ToString)
-        RichTextBoxPrintCtrl1.SelectedText = ""
+        If Err.Number = 0 Then RichTextBoxPrintCtrl1.SelectedText = ""
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click

@@ -318,7 +318,7 @@ Partial Public Class UI
             End If
             ' 6 is the Yes result of MsgBox.
             If msgrslt = 6 Then
-                SaveFile()
+                If Not SaveFile() Then Exit Sub
                 RichTextBoxPrintCtrl1.Clear()
                 OpenFileDialog1.FileName = ""
                 SaveFileDialog1.FileName = ""
@@ -353,7 +353,7 @@ Partial Public Class UI
                 msgrslt = MsgBox("Do you want to save changes made to the current file before continuing?", MsgBoxStyle.YesNo)
             End If
             If msgrslt = 6 Then
-                SaveFile()
+                If Not SaveFile() Then Exit Sub
                 Timer2.Enabled = True
 
                 OpenFileDialog1.FileName = ""
@@ -361,6 +361,8 @@ Partial Public Class UI
                     OpenFileDialog1.InitialDirectory = NotesPath
                 End If
                 OpenFileDialog1.ShowDialog()
+
+                If OpenFileDialog1.FileName = "" Then Exit Sub
                 RichTextBoxPrintCtrl1.LoadFile(OpenFileDialog1.FileName)
                 FName = OpenFileDialog1.FileName
                 Timer2.Enabled = True
@@ -396,7 +398,10 @@ Partial Public Class UI
         End If
     End Sub
 
-    Private Sub SaveFile()
+    ''' <summary>
+    ''' Returns True when the note was written to a ".cnf" file. A failed write is shown to the user.
+    ''' </summary>
+    Private Function SaveFile() As Boolean
         On Error Resume Next
 
         ' A name without ".cnf", including an empty one, is treated as not yet saved, so the user
@@ -415,8 +420,10 @@ Partial Public Class UI
                 RichTextBoxPrintCtrl1.SaveFile(FName)
             End If
         End If
+        ' A cancelled dialog or a failed write returns False, so callers keep the note.
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Exclamation) Else SaveFile = InStr(FName, ".cnf") > 0
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Clear and LoadFile raise TextChanged, which sets txtChanged. Callers enable this timer
@@ -477,7 +484,7 @@ Partial Public Class UI
             objMSWord.Top = -3000
             ' Word receives the note through the clipboard as RTF and returns it the same way, so
             ' whatever the clipboard held before is replaced.
-            Clipboard.SetDataObject(YourTextbox.Rtf)
+            Clipboard.SetData(DataFormats.Rtf, YourTextbox.Rtf)
 
             With objDocument
                 .Content.Paste()
@@ -487,7 +494,7 @@ Partial Public Class UI
 
                 oData = Clipboard.GetDataObject()
 
-                If oData.GetDataPresent(DataFormats.Rtf) Then YourTextbox.Rtf = oData.GetData(DataFormats.Text)
+                If oData.GetDataPresent(DataFormats.Rtf) Then YourTextbox.Rtf = oData.GetData(DataFormats.Rtf)
                 ' Marking the scratch document as saved lets Close run without Word asking whether
                 ' to save it.
                 .Saved = True

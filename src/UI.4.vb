@@ -70,8 +70,8 @@ Partial Public Class UI
 
         On Error Resume Next
         ' The current note is saved before FName is changed and LoadFile replaces the text. An
-        ' empty note is not saved.
-        If (Me.RichTextBoxPrintCtrl1.Text <> "") Then SaveFile()
+        ' empty note is not saved, and a note whose save is cancelled or fails stays.
+        If (Me.RichTextBoxPrintCtrl1.Text <> "") AndAlso Not SaveFile() Then Exit Sub
         FName = NotesPath & "\Getting Started.cnf"
 
         Me.RichTextBoxPrintCtrl1.LoadFile(FName)
@@ -80,7 +80,7 @@ Partial Public Class UI
     Private Sub HowDoIToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HowDoIToolStripMenuItem.Click
 
         On Error Resume Next
-        If (Me.RichTextBoxPrintCtrl1.Text <> "") Then SaveFile()
+        If (Me.RichTextBoxPrintCtrl1.Text <> "") AndAlso Not SaveFile() Then Exit Sub
         FName = NotesPath & "\ClipNotes.UserGuide.cnf"
 
         Me.RichTextBoxPrintCtrl1.LoadFile(FName)

@@ -137,7 +137,6 @@ Partial Public Class UI
         On Error Resume Next
 
         RichTextBox1.Paste()
-        RichTextBox1.Paste()
 
     End Sub
 
@@ -193,8 +192,8 @@ Partial Public Class UI
         On Error Resume Next
 
 
-        ' MsgBox returns 6 for Yes. Neither answer sets e.Cancel, so the form closes whether or
-        ' not the note is saved.
+        ' MsgBox returns 6 for Yes. A save that is cancelled or fails sets e.Cancel, so the form
+        ' stays open with the note.
         Dim response As Integer = 0
 
         'If user wants save before
@@ -215,7 +214,7 @@ Partial Public Class UI
             If response = 6 Then
 
                 'Save Changes
-                SaveFile()
+                If Not SaveFile() Then e.Cancel = True : Exit Sub
 
             Else
 
@@ -288,7 +287,7 @@ Partial Public Class UI
         'error handling
         On Error Resume Next
 
-        SaveFile()
+        If Not SaveFile() Then Exit Sub
 
         Timer2.Enabled = True
 
@@ -301,7 +300,7 @@ Partial Public Class UI
         'error handling
         On Error Resume Next
 
-        SaveFile()
+        If Not SaveFile() Then Exit Sub
 
         Timer2.Enabled = True
 
@@ -367,7 +366,8 @@ Partial Public Class UI
 
                     Else
 
-                        'Do nothing, because user clicked cancel/no instance of cnf found
+                        'Stay open, because user clicked cancel/no instance of cnf found
+                        Exit Sub
 
                     End If
 
@@ -379,7 +379,13 @@ Partial Public Class UI
 
         End If
 
-        End
+        ' A failed save is shown and keeps the program open. Otherwise the form closes, and
+        ' FormClosing does not ask again.
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Exclamation) : Exit Sub
+
+        txtChanged = False
+
+        Close()
 
     End Sub
 
@@ -405,7 +411,7 @@ Partial Public Class UI
         SaveFileDialog1.FileName = ""
 
         'Save The file
-        SaveFile()
+        If Not SaveFile() Then Exit Sub
 
         Timer2.Enabled = True
 

@@ -47,6 +47,26 @@ Module Driver
         ui.RichTextBoxPrintCtrl1.Select(start, length)
     End Sub
 
+    ''' <summary>
+    ''' Runs action while a timer answers each modal window it opens, in turn: it clicks the button
+    ''' with the answer's text, or closes the window for "Cancel". Every answer must be used; a
+    ''' window beyond them is closed.
+    ''' </summary>
+    Sub Answering(ByVal action As Action, ParamArray ByVal answers() As String)
+        Dim pending As New Queue(Of String)(answers)
+        Using answerer As New Timer With {.Interval = 300, .Enabled = True}
+            AddHandler answerer.Tick,
+                Sub()
+                    Dim window = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                    If window Is Nothing Then Return
+                    Dim answer = If(pending.Count = 0, "Cancel", pending.Dequeue())
+                    If answer = "Cancel" Then window.Close() Else window.Controls.OfType(Of Button)().First(Function(b) b.Text = answer).PerformClick()
+                End Sub
+            action()
+        End Using
+        Assert.Empty(pending)
+    End Sub
+
     Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
     End Function

@@ -40,10 +40,10 @@ Public Class EditTests
         Assert.True(ui.Panel1.Visible)
         ui.TextBox1.Text = "alpha"
         ui.Button1.PerformClick()
-        Assert.Equal(11, note.SelectionStart)
+        Assert.Equal(0, note.SelectionStart)
         Assert.Equal(5, note.SelectionLength)
         ui.FindNextToolStripMenuItem.PerformClick()
-        Assert.Equal(22, note.SelectionStart)
+        Assert.Equal(11, note.SelectionStart)
     End Sub
 
     <Fact>
@@ -58,7 +58,14 @@ Public Class EditTests
         note.Select(0, 0)
         ui.Button2.PerformClick()
         Assert.Equal("dog dog and a cat", note.Text)
+        note.Select(8, 3)
+        note.SelectionFont = New Font(note.Font, FontStyle.Bold)
         ui.Button3.PerformClick()
+        Assert.Equal("dog dog and a dog", note.Text)
+        note.Select(8, 3)
+        Assert.True(note.SelectionFont.Bold)
+        note.Select(0, 0)
+        ui.Button2.PerformClick()
         Assert.Equal("dog dog and a dog", note.Text)
     End Sub
 

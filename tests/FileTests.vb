@@ -51,8 +51,8 @@ Public Class FileTests
     End Sub
 
     ''' <summary>
-    ''' With no ".cnf" name the save asks for one; the dialog is cancelled at once by a timer, and
-    ''' the name it keeps decides whether anything is written.
+    ''' With no ".cnf" name the save asks for one; the dialog is cancelled at once, and the name it
+    ''' keeps decides whether anything is written.
     ''' </summary>
     <Theory>
     <InlineData("plain.txt", False)>
@@ -60,12 +60,30 @@ Public Class FileTests
     Public Sub SaveWritesOnlyANameHoldingCnf(ByVal name As String, ByVal written As Boolean)
         SetNote(ui, "unnamed")
         ui.SaveFileDialog1.FileName = NotePath(name)
-        Using closer As New Timer With {.Interval = 300, .Enabled = True}
-            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)?.Close()
-            ui.SaveToolStripMenuItem.PerformClick()
-        End Using
+        Answering(Sub() ui.SaveToolStripMenuItem.PerformClick(), "Cancel")
         Assert.Equal(NotePath(name), GetField(ui, "FName"))
         Assert.Equal(written, File.Exists(NotePath(name)))
+    End Sub
+
+    <Fact>
+    Public Sub ACancelledOrFailedSaveKeepsTheNoteAndIsNotShownAsSaved()
+        SetNote(ui, "unsaved words")
+        Answering(Sub() ui.NewToolStripMenuItem.PerformClick(), "Yes", "Cancel")
+        Assert.Equal("unsaved words", ui.RichTextBoxPrintCtrl1.Text)
+        SetField(ui, "FName", NotePath(Path.Combine("gone", "kept.cnf")))
+        Answering(Sub() ui.ToolStripButton3.PerformClick(), "OK")
+        Assert.Equal("", ui.ToolStripStatusLabel2.Text)
+        Assert.False(ui.Timer2.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAndClosingStayOpenWhenTheSaveIsCancelledAndOtherwiseCloseTheForm()
+        SetNote(ui, "unsaved words")
+        Answering(Sub() ui.ExitToolStripMenuItem.PerformClick(), "Yes", "Cancel")
+        Answering(Sub() ui.Close(), "Yes", "Cancel")
+        Assert.False(ui.IsDisposed)
+        Answering(Sub() ui.ExitToolStripMenuItem.PerformClick(), "No")
+        Assert.True(ui.IsDisposed)
     End Sub
 
     <Fact>
@@ -79,6 +97,10 @@ Public Class FileTests
         SetNote(ui, "")
         ui.HowDoIToolStripMenuItem.PerformClick()
         Assert.StartsWith("Clip Notes User Guide", ui.RichTextBoxPrintCtrl1.Text)
+        SetNote(ui, "unsaved words")
+        SetField(ui, "FName", NotePath(Path.Combine("gone", "kept.cnf")))
+        Answering(Sub() ui.ViewHelpToolStripMenuItem.PerformClick(), "OK")
+        Assert.Equal("unsaved words", ui.RichTextBoxPrintCtrl1.Text)
     End Sub
 
     <Fact>

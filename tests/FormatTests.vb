@@ -33,6 +33,17 @@ Public Class FormatTests
         Assert.True(ui.txtChanged)
     End Sub
 
+    <Fact>
+    Public Sub CancellingTheCustomFontKeepsAMixedSelection()
+        Dim note = ui.RichTextBoxPrintCtrl1
+        SetNote(ui, "bold plain", 0, 4)
+        note.SelectionFont = New Font(note.Font, FontStyle.Bold)
+        note.Select(0, 10)
+        Answering(Sub() ui.CustomToolStripMenuItem2.PerformClick(), "Cancel")
+        note.Select(0, 4)
+        Assert.True(note.SelectionFont.Bold)
+    End Sub
+
     ''' <summary>
     ''' Every style toggle on the tool bar and in the menu flips its own style on any of the eight
     ''' starting styles and keeps the other two.

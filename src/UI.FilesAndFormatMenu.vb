@@ -316,8 +316,7 @@ Partial Public Class UI
             Else
                 msgrslt = MsgBox("Do you want to save changes made to the current file before continuing?", MsgBoxStyle.YesNo)
             End If
-            ' 6 is the Yes result of MsgBox.
-            If msgrslt = 6 Then
+            If msgrslt = MsgBoxResult.Yes Then
                 If Not SaveFile() Then Exit Sub
                 RichTextBoxPrintCtrl1.Clear()
                 OpenFileDialog1.FileName = ""
@@ -352,7 +351,7 @@ Partial Public Class UI
             Else
                 msgrslt = MsgBox("Do you want to save changes made to the current file before continuing?", MsgBoxStyle.YesNo)
             End If
-            If msgrslt = 6 Then
+            If msgrslt = MsgBoxResult.Yes Then
                 If Not SaveFile() Then Exit Sub
                 Timer2.Enabled = True
 

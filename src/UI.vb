@@ -192,8 +192,7 @@ Partial Public Class UI
         On Error Resume Next
 
 
-        ' MsgBox returns 6 for Yes. A save that is cancelled or fails sets e.Cancel, so the form
-        ' stays open with the note.
+        ' A save that is cancelled or fails sets e.Cancel, so the form stays open with the note.
         Dim response As Integer = 0
 
         'If user wants save before
@@ -211,7 +210,7 @@ Partial Public Class UI
             End If
 
             'Check if user wants to save changes
-            If response = 6 Then
+            If response = MsgBoxResult.Yes Then
 
                 'Save Changes
                 If Not SaveFile() Then e.Cancel = True : Exit Sub
@@ -331,7 +330,7 @@ Partial Public Class UI
             Response = MsgBox("Do you want to save the current file before continuing?", MsgBoxStyle.YesNo)
 
             'If user wants to save then save
-            If Response = 6 Then
+            If Response = MsgBoxResult.Yes Then
 
                 'If existing CNF is being saved then
                 If InStr(FName, ".cnf") > 0 Then

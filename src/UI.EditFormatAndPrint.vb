@@ -73,7 +73,6 @@ Partial Public Class UI
 
     Private Sub FindNextToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindNextToolStripMenuItem.Click
         On Error Resume Next
-        Dim comment As String = ""
         If Find = "" Then Exit Sub
         ' Moving past the length of the last search keeps Find from matching the same place again.
         ' A match at 10 for "abc" makes the next search start at 13. With no last match, or when
@@ -157,8 +156,7 @@ Partial Public Class UI
             End If
             ' Find(string) selects the match when it finds one. When it finds nothing, nothing is
             ' replaced.
-            Dim CheckText As Integer = RichTextBoxPrintCtrl1.Find(Find)
-            If CheckText < 0 Then Exit Sub
+            If RichTextBoxPrintCtrl1.Find(Find) < 0 Then Exit Sub
         End If
         If TextBox2.Text = "" Or TextBox2.Text = "[Replace with ... ]" Then Exit Sub
         RichTextBoxPrintCtrl1.SelectedText = TextBox2.Text
@@ -431,7 +429,7 @@ Partial Public Class UI
         On Error Resume Next
         ' Clipboard.SetText throws on an empty string, or when the clipboard cannot be set. The
         ' selection is then kept, so no text is lost.
-        Clipboard.SetText(RichTextBoxPrintCtrl1.SelectedText.ToString)
+        Clipboard.SetText(RichTextBoxPrintCtrl1.SelectedText)
         If Err.Number = 0 Then RichTextBoxPrintCtrl1.SelectedText = ""
     End Sub
 

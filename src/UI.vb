@@ -486,15 +486,15 @@ Partial Public Class UI
 
             ' With nothing selected, SetText raises an error, which On Error Resume Next skips,
             ' leaving the clipboard as it was.
-            Clipboard.SetText(RichTextBoxPrintCtrl1.SelectedText.ToString)
+            Clipboard.SetText(RichTextBoxPrintCtrl1.SelectedText)
 
         ElseIf TextBox1.Focused = True Then
 
-            Clipboard.SetText(TextBox1.SelectedText.ToString)
+            Clipboard.SetText(TextBox1.SelectedText)
 
         ElseIf TextBox2.Focused = True Then
 
-            Clipboard.SetText(TextBox2.SelectedText.ToString)
+            Clipboard.SetText(TextBox2.SelectedText)
 
         Else
 
